@@ -115,7 +115,8 @@ Public Class Form1
           ComboBox2.Items.Add("" + sr3.ReadLine + "")
         End If
         If i = 4 Then
-          TextBox4.Text = sr3.ReadToEnd()
+          del_dat = sr3.ReadToEnd()
+          TextBox4.Text = del_dat
         End If
       End While
       sr3.Close()
@@ -213,8 +214,8 @@ Public Class Form1
         Exit Sub
       End If
     End If
-    Dim sr1 As New IO.StreamWriter(dat_dir & "\" + URL + ".txt", False, System.Text.Encoding.Default)
-    If CheckBox1.Checked = True Then
+    Dim sr1 As New IO.StreamWriter(dat_dir & "\" + URL + ".txt", False, System.Text.Encoding.GetEncoding(932))
+    If CheckBox2.Checked = True Then
       data = data.Replace(vbLf, vbCrLf)
     End If
     sr1.Write(data)
@@ -272,7 +273,7 @@ L0:
       Next
 
       ''getdat関数を渡す
-      getdat(line(0), 0, line(1), ListBox2.SelectedIndex)
+      getdat(line(0), 0, line(1), ListBox2.Items.Count - 1)
       act_dat(0) = line(0)
       act_dat(1) = line(1)
       add_log("[" + line(1) + "]をタスクに追加")
@@ -311,7 +312,7 @@ L0:
   End Sub
 
   Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
-    getdat(act_dat(0), 1, act_dat(1), -1)
+    getdat(act_dat(0), 1, act_dat(1), ListBox2.FindString(act_dat(0)))
   End Sub
 
   Private Sub MenuItem6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
@@ -344,7 +345,7 @@ L0:
     ListBox5.Items.Add(Today + " " + TimeOfDay + " " + "ログを消去")
   End Sub
 
-  Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
     If e.KeyChar < "0"c Or e.KeyChar > "9"c Then
       e.Handled = True
     End If
@@ -511,7 +512,7 @@ L0:
     add_log("[" + fn + "<>" + title + "をHTMLに自動変換しました")
   End Sub
   Private Function is_under(ByVal base_dir As String, ByVal target As String) As Boolean
-    Dim root As String = Path.GetFullPath(base_dir).TrimEnd("\"c) + "\"
+    Dim root As String = Path.GetFullPath(base_dir).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar
     Return Path.GetFullPath(target).StartsWith(root, StringComparison.OrdinalIgnoreCase)
   End Function
   Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -613,7 +614,7 @@ L0:
         cntCol += 1
       Next
       ''getdat関数を渡す
-      getdat(line(0), 0, line(1), ListBox2.Items.Count)
+      getdat(line(0), 0, line(1), ListBox2.Items.Count - 1)
       act_dat(0) = line(0)
       act_dat(1) = line(1)
       add_log("[" + line(1) + "]をタスクに追加")
