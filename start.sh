@@ -2,8 +2,8 @@
 # Builds and starts Manny3 from its output folder under Mono, with the board stand-in
 # (stubs/BoardServer) in the background, reached through http_proxy; stops it when Manny3 exits.
 cd "$(dirname "$0")"
-dotnet build src/Manny3.vbproj --nologo -v q >/dev/null || exit 1
-dotnet build stubs/BoardServer/BoardServer.vbproj --nologo -v q >/dev/null || exit 1
+dotnet build src/Manny3.vbproj --nologo -v q || exit 1
+dotnet build stubs/BoardServer/BoardServer.vbproj --nologo -v q || exit 1
 port=${BOARD_PORT:-18080}
 mono stubs/BoardServer/bin/Debug/net48/BoardServer.exe "$port" stubs/BoardServer/data &
 server=$!
