@@ -5,11 +5,6 @@ Partial Class AboutBox1
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents OKButton As System.Windows.Forms.Button
 
-    Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-    End Sub
-
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
     Me.Label1 = New System.Windows.Forms.Label
     Me.Label2 = New System.Windows.Forms.Label

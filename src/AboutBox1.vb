@@ -1,5 +1,10 @@
 Public Class AboutBox1
 
+  Public Sub New()
+    MyBase.New()
+    InitializeComponent()
+  End Sub
+
   Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Me.Text = My.Application.Info.Title + " のバージョン情報"
     Label1.Text = My.Application.Info.Title
