@@ -114,6 +114,9 @@ Public Class Form1
         If i = 1 Then
           ComboBox2.Items.Add("" + sr3.ReadLine + "")
         End If
+        If i = 2 Or i = 3 Then
+          sr3.ReadLine()
+        End If
         If i = 4 Then
           del_dat = sr3.ReadToEnd()
           TextBox4.Text = del_dat
@@ -146,7 +149,7 @@ Public Class Form1
     If (index2 > -1) Then
       ProgressBar1.Value = 10
       add_log(title + "は見つからないかdat落ちしました")
-      If CheckBox7.Checked = True Then
+      If CheckBox7.Checked = True And nowgetind > -1 Then
         ListBox2.Items.RemoveAt(nowgetind)
         del_dat += URL + vbCrLf
         TextBox4.Text = del_dat
@@ -201,6 +204,7 @@ Public Class Form1
         ProgressBar1.Value = 10
         add_log("[" + title + "]は1000を超えました")
         ProgressBar1.Value = 0
+        sr2.Close()
         Exit Sub
       End If
       sr2.Close()
@@ -356,7 +360,7 @@ L0:
   End Sub
   Private Sub add_log(ByVal log As String)
     ListBox5.Items.Add(Today + " " + TimeOfDay + " " + log)
-    If Not ListBox1.Items.Count <= 0 Then
+    If Not ListBox5.Items.Count <= 0 Then
       ListBox5.SelectedIndex = ListBox5.Items.Count - 1
     End If
   End Sub
@@ -423,7 +427,7 @@ L0:
     Dim BLine As String = ""
     Dim Color As String
     Dim read_dat(10) As String
-    Dim title As String
+    Dim title As String = ""
     Dim data2 As String = ""
     intCheck = -1
     Dim current_path As String = Directory.GetCurrentDirectory()
@@ -494,7 +498,8 @@ L0:
     reader.Close()
 
     data2 = "<HTML><HEAD><TITLE>" + title + "</TITLE></HEAD><BODY>" + vbCrLf + data2 + vbCrLf + "</BODY></HTML>"
-    Dim html_path As String = current_path + "\html\" + title + ".html"
+    Dim html_name As String = String.Join("_", title.Split("\/:*?""<>|".ToCharArray()))
+    Dim html_path As String = current_path + "\html\" + html_name + ".html"
     If Not is_under(current_path + "\html", html_path) Then
       Exit Sub
     End If
@@ -503,7 +508,7 @@ L0:
     sr.Close()
     If show = 0 Then
       If CheckBox8.Checked = True Then
-        AxWebBrowser1.Navigate(Directory.GetCurrentDirectory + "\html\" + title + ".html")
+        AxWebBrowser1.Navigate(Directory.GetCurrentDirectory + "\html\" + html_name + ".html")
       Else
         AxWebBrowser1.Navigate(dat_dir + "\" + fn + ".txt")
       End If

@@ -89,6 +89,8 @@ Public Class JobTests
     File.WriteAllText(Path.Combine(Work, "search.txt"), "スレ" & vbCrLf)
     File.WriteAllText(Path.Combine(Work, "color.txt"), "blue" & vbCrLf)
     File.WriteAllText(Path.Combine(Work, "del_dat.txt"), "1000000009.dat" & vbCrLf)
+    File.WriteAllText(Path.Combine(Work, "dat.txt"), "1000000001.dat" & vbCrLf)
+    File.WriteAllText(Path.Combine(Work, "color_condition.txt"), "aaaa<>ID<>blue" & vbCrLf)
     Start()
     Assert.True(form.Visible)
     Assert.Equal({"1000000001.dat<>スレA (3)", "1000000002.dat<>スレB (1)", ""}, form.ListBox1.Items.Cast(Of String)())
@@ -153,6 +155,8 @@ Public Class JobTests
     File.Delete(Path.Combine(Board, "ex14.2ch.net/news4vip/dat/1000000001.dat"))
     form.MenuItem4.PerformClick()
     Assert.Equal({"1000000002.dat<>スレB (1)"}, Tasks())
+    form.MenuItem4.PerformClick()
+    Assert.Equal({"1000000002.dat<>スレB (1)"}, Tasks())
   End Sub
 
   <Fact> Public Sub Job07_TimerFetchesTasksInTurnAndRefreshesSubject()
@@ -194,13 +198,13 @@ Public Class JobTests
     Assert.False(form.CheckBox8.Enabled Or form.CheckBox8.Checked)
   End Sub
 
-  <Fact> Public Sub Job08_HtmlTitleLeavingTheHtmlFolderIsRefused()
-    Serve("ex14.2ch.net/news4vip/dat/1000000002.dat", "名無し<><>2007/01/01 01:00:00 ID:dddd<> 二 <>..\..\スレB" & vbLf)
+  <Fact> Public Sub Job08_HtmlFileNameKeepsTitleInsideTheHtmlFolder()
+    Serve("ex14.2ch.net/news4vip/dat/1000000002.dat", "名無し<><>2007/01/01 01:00:00 ID:dddd<> 二 <>..\..\A/B?スレB" & vbLf)
     Start()
     form.CheckBox3.Checked = True
     DoubleClick(form.ListBox1, 1)
-    Assert.False(File.Exists(Path.Combine(Path.GetTempPath(), "スレB.html")))
-    Assert.DoesNotContain("HTMLに自動変換しました", Log())
+    Assert.False(File.Exists(Path.Combine(Path.GetTempPath(), "A", "B?スレB.html")))
+    Assert.StartsWith("<HTML><HEAD><TITLE>..\..\A/B?スレB</TITLE>", Saved("html/.._.._A_B_スレB.html"))
   End Sub
 
   <Fact> Public Sub Job09_ColouringConditionsAreAddedAndRemoved()
