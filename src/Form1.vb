@@ -9,7 +9,7 @@ Public Class Form1
     Dim home As String = "http://ex14.2ch.net/news4vip/subject.txt"
     Dim ver As String = My.Application.Info.Version.ToString
     Dim getind As Integer
-    Dim flag As Boolean
+    Dim interval_focused As Boolean
     Dim act_dat(2) As String
     Dim del_dat As String = ""
 
@@ -46,8 +46,8 @@ Public Class Form1
         End
       Case "2"
         If ver <> strData(1) Then
-          Dim a1 As Integer = MsgBox("Ver" + strData(1).ToString + "が公開されています" + vbCrLf + "サイトに接続しますか？", MsgBoxStyle.YesNo)
-          If (a1 = MsgBoxResult.Yes) Then
+          Dim answer As Integer = MsgBox("Ver" + strData(1).ToString + "が公開されています" + vbCrLf + "サイトに接続しますか？", MsgBoxStyle.YesNo)
+          If (answer = MsgBoxResult.Yes) Then
             If strData(2) Like "http://*" OrElse strData(2) Like "https://*" Then
               Process.Start(strData(2))
             End If
@@ -58,7 +58,7 @@ Public Class Form1
         MsgBox(strData(3))
     End Select
     ''******************************Ver UP チェック****************************************
-    Dim reedr As New IO.StreamReader("" + IO.Directory.GetCurrentDirectory() + "\Manny3.ini", System.Text.Encoding.GetEncoding(932))
+    Dim reader As New IO.StreamReader("" + IO.Directory.GetCurrentDirectory() + "\Manny3.ini", System.Text.Encoding.GetEncoding(932))
     NotifyIcon1.Text = Me.Text
     Me.Visible = True
     Me.WindowState = FormWindowState.Normal
@@ -66,8 +66,8 @@ Public Class Form1
     add_log("Manny3を起動")
     getsubject(home)
     TextBox2.Text = Timer1.Interval.ToString
-    While (reedr.Peek > -1)
-      ini_line = reedr.ReadLine
+    While (reader.Peek > -1)
+      ini_line = reader.ReadLine
       Select Case ini_index
         Case 0
           Timer1.Interval = ini_line
@@ -90,7 +90,7 @@ Public Class Form1
       End Select
       ini_index += 1
     End While
-    reedr.Close()
+    reader.Close()
     For i = 0 To 4
       ProgressBar1.Value = i * 2
       Dim s As String = ""
@@ -218,13 +218,13 @@ Public Class Form1
         Exit Sub
       End If
     End If
-    Dim sr1 As New IO.StreamWriter(dat_dir & "\" + URL + ".txt", False, System.Text.Encoding.GetEncoding(932))
+    Dim sw As New IO.StreamWriter(dat_dir & "\" + URL + ".txt", False, System.Text.Encoding.GetEncoding(932))
     If CheckBox2.Checked = True Then
       data = data.Replace(vbLf, vbCrLf)
     End If
-    sr1.Write(data)
+    sw.Write(data)
     ProgressBar1.Value = 10
-    sr1.Close()
+    sw.Close()
     If CheckBox3.Checked = True Then
       dat_enc(URL, show)
     Else
@@ -303,7 +303,7 @@ L0:
     Me.Update()
     getdat(line(0), 1, line(1), getind)
     add_log("[" + line(0) + "<>" + line(1) + "]を自動取得")
-    If flag <> True Then
+    If interval_focused <> True Then
       TextBox2.Text = Timer1.Interval.ToString
     End If
     If CheckBox1.Checked = True Then
@@ -319,14 +319,14 @@ L0:
     getdat(act_dat(0), 1, act_dat(1), ListBox2.FindString(act_dat(0)))
   End Sub
 
-  Private Sub MenuItem6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+  Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
     On Error Resume Next
     Dim temp As String = ListBox2.SelectedItem
     ListBox2.Items.Remove(ListBox2.SelectedItem)
     add_log("[" + temp + "]をタスクから削除")
   End Sub
 
-  Private Sub MenuItem7_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+  Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
     Dim line(2) As String
     Dim cntCol As Integer
 
@@ -365,11 +365,11 @@ L0:
     End If
   End Sub
   Private Sub TextBox2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
-    flag = True
+    interval_focused = True
   End Sub
 
   Private Sub TextBox2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.LostFocus
-    flag = False
+    interval_focused = False
   End Sub
 
   Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
@@ -432,10 +432,10 @@ L0:
     intCheck = -1
     Dim current_path As String = Directory.GetCurrentDirectory()
 
-    '保存するHTML
-    Dim sfn2 As String = fn.Replace(current_path + "\dat\", "")
-    sfn2 = sfn2.Replace(".dat", "")
-    sfn2 = sfn2.Replace(".txt", "")
+    '自スレへのリンクを置き換えるスレッドのキー
+    Dim thread_key As String = fn.Replace(current_path + "\dat\", "")
+    thread_key = thread_key.Replace(".dat", "")
+    thread_key = thread_key.Replace(".txt", "")
 
     While (reader.Peek > -1)
       i += 1
@@ -456,7 +456,7 @@ L0:
 
       Dim re_array(5) As String
       read_dat(3) = read_dat(3).Replace("<br>", "<BR>" + vbCrLf)
-      read_dat(3) = read_dat(3).Replace("../test/read.cgi/news4vip/" + sfn2 + "/", "#")
+      read_dat(3) = read_dat(3).Replace("../test/read.cgi/news4vip/" + thread_key + "/", "#")
       Dim p As String = ""
       If CheckBox4.Checked = True Then
         If ListBox3.Items.Count <= 0 Then
@@ -503,9 +503,9 @@ L0:
     If Not is_under(current_path + "\html", html_path) Then
       Exit Sub
     End If
-    Dim sr As New IO.StreamWriter(html_path, False, System.Text.Encoding.GetEncoding(932))
-    sr.Write(data2)
-    sr.Close()
+    Dim sw As New IO.StreamWriter(html_path, False, System.Text.Encoding.GetEncoding(932))
+    sw.Write(data2)
+    sw.Close()
     If show = 0 Then
       If CheckBox8.Checked = True Then
         AxWebBrowser1.Navigate(Directory.GetCurrentDirectory + "\html\" + html_name + ".html")
@@ -544,9 +544,9 @@ L0:
       End While
     End If
     ComboBox2.Items.Add(temp)
-    Dim sr3 As New IO.StreamWriter("color.txt", True, System.Text.Encoding.Default)
-    sr3.Write(temp + vbCrLf)
-    sr3.Close()
+    Dim sw As New IO.StreamWriter("color.txt", True, System.Text.Encoding.Default)
+    sw.Write(temp + vbCrLf)
+    sw.Close()
     add_log(TextBox3.Text + "<>" + ComboBox1.Text + "<>" + ComboBox2.Text + "を色付け条件に追加")
   End Sub
 
@@ -603,7 +603,7 @@ L0:
   End Sub
 
   Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-    sreach()
+    search()
   End Sub
 
   Private Sub ListBox4_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox4.DoubleClick
@@ -627,8 +627,8 @@ L0:
   End Sub
 
   Private Sub Form1_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-    Dim cp As Integer = MsgBox("Manny3を終了してもよろしいですか?", MsgBoxStyle.YesNo)
-    If cp <> MsgBoxResult.Yes Then
+    Dim answer As Integer = MsgBox("Manny3を終了してもよろしいですか?", MsgBoxStyle.YesNo)
+    If answer <> MsgBoxResult.Yes Then
       e.Cancel = True
     End If
   End Sub
@@ -648,7 +648,7 @@ L0:
     Else
     End If
   End Sub
-  Private Sub sreach()
+  Private Sub search()
     ListBox4.Items.Clear()
     Dim temp As String = ComboBox3.Text
     Dim i As Integer
@@ -678,13 +678,13 @@ L0:
       End While
     End If
     ComboBox3.Items.Add(temp)
-    Dim sr3 As New IO.StreamWriter("search.txt", True, System.Text.Encoding.Default)
-    sr3.Write(temp + vbCrLf)
-    sr3.Close()
+    Dim sw As New IO.StreamWriter("search.txt", True, System.Text.Encoding.Default)
+    sw.Write(temp + vbCrLf)
+    sw.Close()
   End Sub
   Private Sub ComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox3.KeyDown
     If e.KeyCode = Keys.Enter Then
-      sreach()
+      search()
     End If
   End Sub
 
@@ -727,9 +727,9 @@ L0:
     CheckBox4.Checked.ToString + vbCrLf, CheckBox5.Checked.ToString + vbCrLf, CheckBox6.Checked.ToString + vbCrLf, CheckBox7.Checked.ToString + vbCrLf, CheckBox8.Checked.ToString + vbCrLf}
     Dim s2 As String = String.Concat(p)
 
-    Dim sr As New IO.StreamWriter("" + IO.Directory.GetCurrentDirectory() + "\Manny3.ini", False, System.Text.Encoding.GetEncoding(932))
-    sr.Write(s2)
-    sr.Close()
+    Dim sw As New IO.StreamWriter("" + IO.Directory.GetCurrentDirectory() + "\Manny3.ini", False, System.Text.Encoding.GetEncoding(932))
+    sw.Write(s2)
+    sw.Close()
     add_log("設定を保存しました")
   End Sub
 #End Region
