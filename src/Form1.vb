@@ -33,14 +33,13 @@ Public Class Form1
     Dim en As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
     Dim check_data As String = en.GetString(check_dat)
     Dim SplitWord = "<>"
-    Dim strLine As String = check_data
     Dim strData(5) As String      '新しい配列を宣言
     Dim cntRow As Integer = 0      '行数カウント用
-    For Each col As String In Split(strLine, SplitWord, -1, CompareMethod.Text)
+    For Each col As String In Split(check_data, SplitWord, -1, CompareMethod.Text)
       strData(cntRow) = col
       cntRow += 1
     Next
-    Select Case strData(0).ToString
+    Select Case strData(0)
       Case "1"
         MsgBox("なんか規制入ってます")
         End
@@ -58,7 +57,7 @@ Public Class Form1
         MsgBox(strData(3))
     End Select
     ''******************************Ver UP チェック****************************************
-    Dim reader As New IO.StreamReader("" + IO.Directory.GetCurrentDirectory() + "\Manny3.ini", System.Text.Encoding.GetEncoding(932))
+    Dim reader As New IO.StreamReader(IO.Directory.GetCurrentDirectory() + "\Manny3.ini", en)
     NotifyIcon1.Text = Me.Text
     Me.Visible = True
     Me.WindowState = FormWindowState.Normal
@@ -106,13 +105,12 @@ Public Class Form1
         s = "del_dat.txt"
       End If
       Dim sr3 As New IO.StreamReader(s, System.Text.Encoding.Default)
-      Dim sb As New System.Text.StringBuilder(CType(FileLen(s) * 1.1, Integer))
       While Not sr3.Peek() = -1
         If i = 0 Then
-          ComboBox3.Items.Add("" + sr3.ReadLine + "")
+          ComboBox3.Items.Add(sr3.ReadLine)
         End If
         If i = 1 Then
-          ComboBox2.Items.Add("" + sr3.ReadLine + "")
+          ComboBox2.Items.Add(sr3.ReadLine)
         End If
         If i = 2 Or i = 3 Then
           sr3.ReadLine()
@@ -162,9 +160,6 @@ Public Class Form1
       Exit Sub
     End If
 
-    Dim ms As New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(data))
-    Dim sr As New IO.StreamReader(ms)
-
     ProgressBar1.Value = 5
     Dim match As String
     Dim count As Integer = 0
@@ -177,14 +172,13 @@ Public Class Form1
       Exit Sub
     End If
     If System.IO.File.Exists(flname) Then
-      Dim sr2 As New IO.StreamReader(dat_dir & "\" + URL + ".txt", System.Text.Encoding.GetEncoding(932))
+      Dim sr2 As New IO.StreamReader(dat_dir & "\" + URL + ".txt", en)
       While (sr2.Peek() > -1)
         count += 1
         line = sr2.ReadLine
         For i = 0 To 4
           Dim SplitWord = "<>"
-          Dim strLine As String = line
-          For Each substr As String In Split(strLine, SplitWord)
+          For Each substr As String In Split(line, SplitWord)
             read_dat(i) = substr
             i += 1
           Next
@@ -218,7 +212,7 @@ Public Class Form1
         Exit Sub
       End If
     End If
-    Dim sw As New IO.StreamWriter(dat_dir & "\" + URL + ".txt", False, System.Text.Encoding.GetEncoding(932))
+    Dim sw As New IO.StreamWriter(dat_dir & "\" + URL + ".txt", False, en)
     If CheckBox2.Checked = True Then
       data = data.Replace(vbLf, vbCrLf)
     End If
@@ -241,7 +235,6 @@ Public Class Form1
     Dim en As System.Text.Encoding
     Dim data As String
     Dim sw As IO.StreamWriter
-    Dim strLine As String
     Dim c As New WebClient
     c.Headers.Add("User-Agent", "Monazilla/1.00(Manny/3.00)")
     binaryData = c.DownloadData(URL)
@@ -251,8 +244,7 @@ Public Class Form1
     sw.Write(data)
     sw.Close()
     SplitWord = vbLf
-    strLine = data
-    For Each col As String In Split(strLine, SplitWord, -1, CompareMethod.Text)
+    For Each col As String In Split(data, SplitWord, -1, CompareMethod.Text)
       ListBox1.Items.Add(col)
     Next
     add_log("subject.txtを更新")
@@ -423,9 +415,7 @@ L0:
     Dim intCheck As Integer
 
     Dim reader As New IO.StreamReader(Directory.GetCurrentDirectory() + "\dat\" + fn + ".txt", System.Text.Encoding.GetEncoding(932))
-    Dim dataLine As String = ""
     Dim BLine As String = ""
-    Dim Color As String
     Dim read_dat(10) As String
     Dim title As String = ""
     Dim data2 As String = ""
@@ -641,11 +631,9 @@ L0:
     End If
   End Sub
   Private Sub auto_add(ByVal url As String)
-    Dim index As Integer = -1
-    index = ListBox2.FindString(url)
+    Dim index As Integer = ListBox2.FindString(url)
     If index = -1 Then
       ListBox2.Items.Add(url + ".dat<>自動追加")
-    Else
     End If
   End Sub
   Private Sub search()
@@ -727,7 +715,7 @@ L0:
     CheckBox4.Checked.ToString + vbCrLf, CheckBox5.Checked.ToString + vbCrLf, CheckBox6.Checked.ToString + vbCrLf, CheckBox7.Checked.ToString + vbCrLf, CheckBox8.Checked.ToString + vbCrLf}
     Dim s2 As String = String.Concat(p)
 
-    Dim sw As New IO.StreamWriter("" + IO.Directory.GetCurrentDirectory() + "\Manny3.ini", False, System.Text.Encoding.GetEncoding(932))
+    Dim sw As New IO.StreamWriter(IO.Directory.GetCurrentDirectory() + "\Manny3.ini", False, System.Text.Encoding.GetEncoding(932))
     sw.Write(s2)
     sw.Close()
     add_log("設定を保存しました")
