@@ -6,9 +6,9 @@ Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' One test a job of ../shared/JOBS.md, through Form1 against the board stand-in (stubs/BoardServer),
+' Tests of each of Form1's features, through Form1 against the board stand-in (stubs/BoardServer),
 ' which answers where http_proxy points, as it does for the program.
-Public Class JobTests
+Public Class Form1Tests
   Implements IDisposable
 
   Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
@@ -85,7 +85,7 @@ Public Class JobTests
     Return form.ListBox2.Items.Cast(Of String)().ToArray()
   End Function
 
-  <Fact> Public Sub Job01_StartListsThreadsAndReadsSavedLists()
+  <Fact> Public Sub StartListsThreadsAndReadsSavedLists()
     File.WriteAllText(Path.Combine(Work, "search.txt"), "スレ" & vbCrLf)
     File.WriteAllText(Path.Combine(Work, "color.txt"), "blue" & vbCrLf)
     File.WriteAllText(Path.Combine(Work, "del_dat.txt"), "1000000009.dat" & vbCrLf)
@@ -100,7 +100,7 @@ Public Class JobTests
     Assert.Contains("Manny3を起動", Log())
   End Sub
 
-  <Fact> Public Sub Job02_SubjectMenuRefreshesThreadList()
+  <Fact> Public Sub SubjectMenuRefreshesThreadList()
     Start()
     Serve("ex14.2ch.net/news4vip/subject.txt", "1000000005.dat<>新スレ (1)" & vbLf)
     form.MenuItem3.PerformClick()
@@ -108,7 +108,7 @@ Public Class JobTests
     Assert.Equal(2, form.ListBox1.Items.Count)
   End Sub
 
-  <Fact> Public Sub Job03_DoubleClickedThreadJoinsTasksIsSavedAndShown()
+  <Fact> Public Sub DoubleClickedThreadJoinsTasksIsSavedAndShown()
     Start()
     DoubleClick(form.ListBox1, 2)
     Assert.Empty(Tasks())
@@ -119,7 +119,7 @@ Public Class JobTests
     Assert.Contains("[スレA (3)]をタスクに追加", Log())
   End Sub
 
-  <Fact> Public Sub Job04_DoubleClickedTaskIsFetchedAgain()
+  <Fact> Public Sub DoubleClickedTaskIsFetchedAgain()
     Start()
     DoubleClick(form.ListBox1, 0)
     Serve("ex14.2ch.net/news4vip/dat/1000000001.dat", Dat1 + Dat1)
@@ -128,7 +128,7 @@ Public Class JobTests
     Assert.Contains("[1000000001.dat<>スレA (3)]を手動取得", Log())
   End Sub
 
-  <Fact> Public Sub Job05_TaskMenuShowsIgnoresAndRemoves()
+  <Fact> Public Sub TaskMenuShowsIgnoresAndRemoves()
     Start()
     DoubleClick(form.ListBox1, 0)
     DoubleClick(form.ListBox1, 1)
@@ -144,7 +144,7 @@ Public Class JobTests
     Assert.Contains("[1000000002.dat<>スレB (1)]をタスクから削除", Log())
   End Sub
 
-  <Fact> Public Sub Job06_DatMenuRefreshesCurrentThreadAndDropsItWhenFallen()
+  <Fact> Public Sub DatMenuRefreshesCurrentThreadAndDropsItWhenFallen()
     Start()
     DoubleClick(form.ListBox1, 1)
     DoubleClick(form.ListBox1, 0)
@@ -159,7 +159,7 @@ Public Class JobTests
     Assert.Equal({"1000000002.dat<>スレB (1)"}, Tasks())
   End Sub
 
-  <Fact> Public Sub Job07_TimerFetchesTasksInTurnAndRefreshesSubject()
+  <Fact> Public Sub TimerFetchesTasksInTurnAndRefreshesSubject()
     Start()
     DoubleClick(form.ListBox1, 0)
     DoubleClick(form.ListBox1, 1)
@@ -176,7 +176,7 @@ Public Class JobTests
     Assert.Equal(Dat2, Saved("dat/1000000002.dat.txt"))
   End Sub
 
-  <Fact> Public Sub Job08_FetchedDatBecomesColouredHtmlShownInViewer()
+  <Fact> Public Sub FetchedDatBecomesColouredHtmlShownInViewer()
     Start()
     Assert.False(form.CheckBox8.Enabled)
     form.CheckBox3.Checked = True
@@ -198,7 +198,7 @@ Public Class JobTests
     Assert.False(form.CheckBox8.Enabled Or form.CheckBox8.Checked)
   End Sub
 
-  <Fact> Public Sub Job08_HtmlFileNameKeepsTitleInsideTheHtmlFolder()
+  <Fact> Public Sub HtmlFileNameKeepsTitleInsideTheHtmlFolder()
     Serve("ex14.2ch.net/news4vip/dat/1000000002.dat", "名無し<><>2007/01/01 01:00:00 ID:dddd<> 二 <>..\..\A/B?スレB" & vbLf)
     Start()
     form.CheckBox3.Checked = True
@@ -207,7 +207,7 @@ Public Class JobTests
     Assert.StartsWith("<HTML><HEAD><TITLE>..\..\A/B?スレB</TITLE>", Saved("html/.._.._A_B_スレB.html"))
   End Sub
 
-  <Fact> Public Sub Job09_ColouringConditionsAreAddedAndRemoved()
+  <Fact> Public Sub ColouringConditionsAreAddedAndRemoved()
     Start()
     form.TextBox3.Text = "aaaa"
     form.ComboBox1.Text = "ID"
@@ -228,7 +228,7 @@ Public Class JobTests
     Assert.Equal({"sage<>メール<>red", "cccc<>メール<>blue"}, form.ListBox3.Items.Cast(Of String)())
   End Sub
 
-  <Fact> Public Sub Job10_SearchFindsThreadsRemembersWordsAndAddsResults()
+  <Fact> Public Sub SearchFindsThreadsRemembersWordsAndAddsResults()
     Start()
     form.ComboBox3.Text = ""
     Click(form.Button4)
@@ -247,7 +247,7 @@ Public Class JobTests
     Assert.Single(Tasks())
   End Sub
 
-  <Fact> Public Sub Job11_FallenThreadIsLoggedRemovedAndIgnored()
+  <Fact> Public Sub FallenThreadIsLoggedRemovedAndIgnored()
     File.Delete(Path.Combine(Board, "ex14.2ch.net/news4vip/dat/1000000002.dat"))
     Start()
     DoubleClick(form.ListBox1, 1)
@@ -261,7 +261,7 @@ Public Class JobTests
     Assert.Equal("1000000002.dat" & vbCrLf, form.TextBox4.Text)
   End Sub
 
-  <Fact> Public Sub Job12_LinkedThreadsJoinTasksUnlessIgnored()
+  <Fact> Public Sub LinkedThreadsJoinTasksUnlessIgnored()
     File.WriteAllText(Path.Combine(Work, "del_dat.txt"), "1000000004.dat" & vbCrLf)
     Start()
     form.CheckBox6.Checked = True
@@ -270,7 +270,7 @@ Public Class JobTests
     Assert.Equal({"1000000001.dat<>スレA (3)", "1000000003.dat<>自動追加"}, Tasks())
   End Sub
 
-  <Fact> Public Sub Job13_SavedDatOver1000IsNotSavedAgain()
+  <Fact> Public Sub SavedDatOver1000IsNotSavedAgain()
     Dim full As String = String.Concat(Enumerable.Repeat(Dat2, 1001))
     File.WriteAllText(Path.Combine(Work, "dat/1000000001.dat.txt"), full, SJIS)
     Start()
@@ -279,7 +279,7 @@ Public Class JobTests
     Assert.Equal(full, Saved("dat/1000000001.dat.txt"))
   End Sub
 
-  <Fact> Public Sub Job14_LineEndsSettingSavesCrLf()
+  <Fact> Public Sub LineEndsSettingSavesCrLf()
     Start()
     form.CheckBox1.Checked = True
     DoubleClick(form.ListBox1, 0)
@@ -289,7 +289,7 @@ Public Class JobTests
     Assert.Equal(Dat1.Replace(vbLf, vbCrLf), Saved("dat/1000000001.dat.txt"))
   End Sub
 
-  <Fact> Public Sub Job15_IntervalTakesDigitsOnly()
+  <Fact> Public Sub IntervalTakesDigitsOnly()
     Start()
     Dim letter As New KeyPressEventArgs("a"c)
     Dim digit As New KeyPressEventArgs("5"c)
@@ -303,7 +303,7 @@ Public Class JobTests
     Assert.Contains("取得時間を12345に変更", Log())
   End Sub
 
-  <Fact> Public Sub Job16_SavedSettingsAreReadBackAtNextStart()
+  <Fact> Public Sub SavedSettingsAreReadBackAtNextStart()
     Start()
     form.CheckBox3.Checked = True
     form.CheckBox6.Checked = True
@@ -318,7 +318,7 @@ Public Class JobTests
        form.CheckBox5.Checked, form.CheckBox6.Checked, form.CheckBox7.Checked, form.CheckBox8.Checked})
   End Sub
 
-  <Fact> Public Sub Job17_LogIsDatedAndCleared()
+  <Fact> Public Sub LogIsDatedAndCleared()
     Start()
     Assert.StartsWith(CStr(Today) + " ", form.ListBox5.Items(0))
     Click(form.Button1)
